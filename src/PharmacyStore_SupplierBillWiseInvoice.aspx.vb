@@ -4,6 +4,7 @@ Imports Cylaza.Mediware.CAS.Domain
 
 Partial Class PharmacyStore_SupplierBillWiseInvoice
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
     Dim objGenFun As New GenFunction
     Dim _genFn As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -706,7 +706,7 @@ Namespace ASP
             ' fields, repeaters and buttons are all re-rendered on partial postbacks.
             __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control12))
             __ctrl.ID = "UpdatePanel1"
-            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width:100%; height:100%; box-sizing:border-box;")
+            TryCast(CObj(__ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%; height:100%; box-sizing:border-box;")
             Return __ctrl
         End Function
 
