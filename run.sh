@@ -93,7 +93,7 @@ test)
     build
     database pharmacystore_test fresh
     export TEST_SITE_DIR=/tmp/pharmacystore-test-site
-    rm -rf "$TEST_SITE_DIR" && cp -r site "$TEST_SITE_DIR"
+    rm -rf "$TEST_SITE_DIR" && cp -r site "$TEST_SITE_DIR" && rm -rf "$TEST_SITE_DIR/App_Data"
     sed -i 's/Database=pharmacystore;/Database=pharmacystore_test;/' "$TEST_SITE_DIR/web.config"
     trap 'stop 8081' EXIT
     serve "$TEST_SITE_DIR" 8081
