@@ -31,7 +31,7 @@ database() {
     pg_ctlcluster 15 main start 2>/dev/null || true
     [ -n "$(psql_admin "-c \"SELECT 1 FROM pg_roles WHERE rolname = 'pharmacystore'\"")" ] ||
         psql_admin "-c \"CREATE ROLE pharmacystore LOGIN PASSWORD 'pharmacystore'\""
-    [ "${2:-}" != fresh ] || psql_admin "-c \"DROP DATABASE IF EXISTS $1\""
+    [ "${2:-}" != fresh ] || psql_admin "-c \"DROP DATABASE IF EXISTS $1 WITH (FORCE)\""
     if [ -z "$(psql_admin "-c \"SELECT 1 FROM pg_database WHERE datname = '$1'\"")" ]; then
         psql_admin "-c \"CREATE DATABASE $1 OWNER pharmacystore\""
         PGPASSWORD=pharmacystore psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U pharmacystore -d "$1" -f src/PharmacyStore.sql
