@@ -56,9 +56,10 @@ Public Class SupplierBillWiseInvoiceTests
     Public Sub Open_ShowsTheThreeListsAndTheDecimalsSetting()
         OpenSignedIn("SC1")
 
-        For Each header As String In {"<th>Sl#</th>", "<th>SLno</th>", "<th>Batch#</th>", "<label for=""txtbillno"">Bill#</label>"}
+        For Each header As String In {"<th>Sl#</th>", "<th>SLno</th>", "<th>Batch#</th>"}
             Assert.Contains(header, _page.Html)
         Next
+        Assert.Matches("Bill#</label>\s*</td>\s*<td>\s*<input [^>]*name=""txtbillno""", _page.Html)
         Assert.Contains("id=""hidHospitalRateRound"" type=""hidden"" value=""2""", _page.Html)
     End Sub
 
