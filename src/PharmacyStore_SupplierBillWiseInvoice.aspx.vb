@@ -124,10 +124,12 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
         Dim billno As String = ""
         Try
 
-            ' This shows a warning only. Execution carries on, and the lookup below still runs.
-            ' Text made only of spaces passes this check and becomes empty after Trim.
-            If txtbillno.Text = "" Then
+            ' An empty bill number, or one of spaces only, shows a warning and the empty list, and
+            ' looks nothing up.
+            If txtbillno.Text.Trim = "" Then
                 _genFn.RunScript(Me, "ShowError('Warning','Please enter  bill#');", True)
+                FillRepeaterSup()
+                Exit Sub
             End If
             ' The session's store counter is passed to the lookup along with the bill number.
             storeid = Session("StoreCounter")
