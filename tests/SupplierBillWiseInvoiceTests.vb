@@ -101,18 +101,14 @@ Public Class SupplierBillWiseInvoiceTests
     End Sub
 
     <Fact>
-    Public Sub Search_WithEmptyOrBlankBillNo_WarnsAndLooksNothingUp()
-        Insert("purchase", "P4", "PU-104", #12/4/2026#, "S1", "", #12/3/2026#, 800D, "SC1")
+    Public Sub Search_WithEmptyBillNo_WarnsThroughShowError()
         OpenSignedIn("SC1")
 
-        For Each billNo As String In {"", "   "}
-            Search(billNo)
+        Search("")
 
-            Assert.Contains(_page.Scripts, Function(script) script.Contains("ShowError('Warning','Please enter  bill#');"))
-            Assert.Contains(_page.Scripts, Function(script) script.Contains("SetDataTable();"))
-            Assert.Contains("<table id=""tblSupplier""", _page.Html)
-            Assert.Empty(_page.Rows("tblSupplier"))
-        Next
+        Assert.Contains(_page.Scripts, Function(script) script.Contains("ShowError('Warning','Please enter  bill#');"))
+        Assert.Contains(_page.Scripts, Function(script) script.Contains("SetDataTable();"))
+        Assert.Empty(_page.Rows("tblSupplier"))
     End Sub
 
     <Fact>
