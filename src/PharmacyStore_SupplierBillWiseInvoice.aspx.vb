@@ -6,7 +6,6 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
     Dim objGenFun As New GenFunction
-    Dim _genFn As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         objGenFun.CheckSession()
         ' These scripts are registered on every request, postbacks included, not only on first
@@ -127,7 +126,7 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
             ' An empty bill number, or one of spaces only, shows a warning and the empty list, and
             ' looks nothing up.
             If txtbillno.Text.Trim = "" Then
-                _genFn.RunScript(Me, "ShowError('Warning','Please enter  bill#');", True)
+                objGenFun.RunScript(Me, "ShowError('Warning','Please enter  bill#');", True)
                 FillRepeaterSup()
                 Exit Sub
             End If
