@@ -114,11 +114,8 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
     End Function
     Private Sub Loadsupplier()
         Dim dvtable As New DataTable
-        Dim count As Integer = 0
-        Dim token As String = ""
         Dim objBLL As New PharmacyStoreBLL
         Dim objGenfunc As New GenFunction
-        Dim iRetVal As Integer
         Dim storeid As String = ""
         Dim billno As String = ""
         Try
@@ -153,14 +150,9 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
     End Sub
     Private Sub LoadPurchasedetails()
         Dim dvtable As New DataTable
-        Dim count As Integer = 0
-        Dim token As String = ""
         Dim objBLL As New PharmacyStoreBLL
         Dim objGenfunc As New GenFunction
-        Dim iRetVal As Integer
         Dim slno As String = ""
-        Dim docheadname As String = ""
-        Dim doctype As String = ""
         Try
             ' The selected purchase key comes from a hidden field posted by the browser.
             slno = hdnslno.Value.Trim()
@@ -192,13 +184,9 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
     End Sub
     Private Sub LoadPurchaseindetails()
         Dim dvtable As New DataTable
-        Dim count As Integer = 0
-        Dim token As String = ""
         Dim objBLL As New PharmacyStoreBLL
         Dim objGenfunc As New GenFunction
-        Dim iRetVal As Integer
         Dim purslno As String = ""
-        Dim dtPurdetIn As New DataTable
         Dim type As String = ""
         Dim docno As String = ""
         Dim itcode As String = ""
