@@ -122,14 +122,14 @@ Partial Class PharmacyStore_SupplierBillWiseInvoice
 
             ' An empty bill number, or one of spaces only, shows a warning and the empty list, and
             ' looks nothing up.
-            If txtbillno.Text.Trim = "" Then
+            billno = txtbillno.Text.Trim
+            If billno = "" Then
                 objGenFun.RunScript(Me, "ShowError('Warning','Please enter  bill#');", True)
                 FillRepeaterSup()
                 Exit Sub
             End If
             ' The session's store counter is passed to the lookup along with the bill number.
             storeid = Session("StoreCounter")
-            billno = txtbillno.Text.Trim
 
             dvtable = objBLL.GetSupdetails(billno, storeid)
 
